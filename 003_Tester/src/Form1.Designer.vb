@@ -27,7 +27,7 @@ Partial Class Form1
         Me.QueryText = New System.Windows.Forms.TextBox
         Me.ShowBtn = New System.Windows.Forms.Button
         Me.OpenBtn = New System.Windows.Forms.Button
-        Me.LocalDBControl1 = New LocalDBNETControl.LocalDBControl
+        Me.LocalDBControl1 = New LocalDBNETControlPPC.LocalDBControlPPC
         Me.SuspendLayout()
         '
         'TextBox1
@@ -139,6 +139,6 @@ Partial Class Form1
     Friend WithEvents CloseBtn As System.Windows.Forms.Button
     Friend WithEvents ShowBtn As System.Windows.Forms.Button
     Friend WithEvents OpenBtn As System.Windows.Forms.Button
-    Friend WithEvents LocalDBControl1 As LocalDBNETControl.LocalDBControl
+    Friend WithEvents LocalDBControl1 As LocalDBNETControlPPC.LocalDBControlPPC
 
 End Class
