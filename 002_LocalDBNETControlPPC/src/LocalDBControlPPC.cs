@@ -130,13 +130,13 @@ namespace LocalDBNETControlPPC
 
         /// <summary>
         /// Text goes to the native library as code page 437 bytes, and replies are read back the
-        /// same way, so the two directions must keep the same code page. The bytes from GetBytes
-        /// carry no trailing zero.
+        /// same way, so the two directions must keep the same code page. The bytes end with a
+        /// zero, as the native side reads each string up to its terminator.
         /// </summary>
         private byte[] StrToByteArray(string str)
         {
             System.Text.Encoding   enc = System.Text.Encoding.GetEncoding(437);
-            return enc.GetBytes(str);
+            return enc.GetBytes(str + "\0");
         }
 
         /// <summary>
