@@ -135,8 +135,7 @@ namespace LocalDBNETControlPPC
         /// </summary>
         private byte[] StrToByteArray(string str)
         {
-            System.Text.Encoding   enc = System.Text.Encoding.GetEncoding(437);
-            return enc.GetBytes(str + "\0");
+            return Encoding.GetEncoding(437).GetBytes(str + "\0");
         }
 
         /// <summary>
@@ -155,8 +154,7 @@ namespace LocalDBNETControlPPC
                 }
             }
 
-            System.Text.Encoding   enc = System.Text.Encoding.GetEncoding(437);
-            return enc.GetString(bytes, 0, nLength);
+            return Encoding.GetEncoding(437).GetString(bytes, 0, nLength);
         }
 
         protected override void Dispose(bool disposing)
