@@ -3,12 +3,9 @@ Imports LocalDBNETControlPPC
 Public Class Form1
 
     Private Sub fnAddMessage(ByVal str As String)
-        Dim sLineBreak As String
-
         ' CR then LF is the line break a multiline TextBox expects, so each call adds one log
         ' line.
-        sLineBreak = "" + Chr(13) + Chr(10)
-        Me.TextBox1.Text = Me.TextBox1.Text + str + sLineBreak
+        Me.TextBox1.Text = Me.TextBox1.Text + str + vbCrLf
     End Sub
 
     Private Sub CreateBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateBtn.Click

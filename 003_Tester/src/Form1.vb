@@ -4,9 +4,8 @@
 Public Class Form1
 
     Private Sub fnAddMessage(ByVal str As String)
-        Dim newline As String = vbNewLine 'control enter char that signals next text line
         ' Each call rebuilds the whole text, so appends slow down as the log grows.
-        TextBox1.Text = TextBox1.Text & str & newline
+        TextBox1.Text = TextBox1.Text & str & vbNewLine
     End Sub
 
     Private Sub Create_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateBtn.Click
