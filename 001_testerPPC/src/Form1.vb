@@ -70,11 +70,9 @@ Public Class Form1
 
         Dim i As Integer, j As Integer
         Dim str As String = ""
-        Dim tmp As String = ""
 
         For i = 0 To LocalDBControlPPC1.GetFieldCount() - 1
-            tmp = LocalDBControlPPC1.GetFieldName(i)
-            str = str + "[" + tmp + "] "
+            str = str + "[" + LocalDBControlPPC1.GetFieldName(i) + "] "
         Next
 
         fnAddMessage("fields: " + str)
@@ -84,8 +82,7 @@ Public Class Form1
         ' field. With no rows, only the fields line is logged.
         For j = 0 To LocalDBControlPPC1.GetRowCount() - 1
             For i = 0 To LocalDBControlPPC1.GetFieldCount() - 1
-                tmp = LocalDBControlPPC1.GetData(j, i)
-                str = str + "[" + tmp + "] "
+                str = str + "[" + LocalDBControlPPC1.GetData(j, i) + "] "
             Next
             fnAddMessage("row: " + str)
             ' Cleared so each log line holds one row.

@@ -74,8 +74,8 @@ Public Class Form1
         'build list of fieldnames
         sMessage = ""
         ' Field indexes start at 0, so a field count of 0 logs "fields: " with nothing after it.
-        For row = 0 To LocalDBControl1.GetFieldCount - 1
-            sFieldName = LocalDBControl1.GetFieldName(row)
+        For col = 0 To LocalDBControl1.GetFieldCount - 1
+            sFieldName = LocalDBControl1.GetFieldName(col)
             sMessage = sMessage & "[" & sFieldName & "] "
         Next
 
